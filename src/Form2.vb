@@ -14,7 +14,7 @@ Public Class Form2
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
             Dim webClient As New System.Net.WebClient
-            Dim result As String = webClient.DownloadString("https://www.vpnprovider.example/desktop")
+            Dim result As String = webClient.DownloadString(My.Settings.ProviderUrl)
             e.Result = decryptText(result)
         Catch ex As Exception
             MsgBox("Following error have occurred during collecting server data:" & vbNewLine & "  - " & ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -84,7 +84,7 @@ Public Class Form2
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         Try
             Dim webClient As New System.Net.WebClient
-            Dim result As String = webClient.DownloadString("https://www.vpnprovider.example/desktop/verify.php?k=" & My.Settings.AKey)
+            Dim result As String = webClient.DownloadString(My.Settings.ProviderUrl & "/verify.php?k=" & My.Settings.AKey)
             e.Result = decryptText(result)
         Catch ex As Exception
             MsgBox("Following error have occurred during license verification:" & vbNewLine & "  - " & ex.Message, MsgBoxStyle.Critical, Me.Text)

@@ -42,7 +42,7 @@ Public Class Form3
         Try
 
             Dim WClient As New WebClient()
-            Dim key As String = WClient.DownloadString("http://www.vpnvendor.example/desktop/key.php?k=" & e.Argument)
+            Dim key As String = WClient.DownloadString(My.Settings.VendorUrl & "/key.php?k=" & e.Argument)
 
             If key <> "" Then
 
@@ -159,7 +159,7 @@ Public Class Form3
         Try
 
             Dim WClient As New WebClient()
-            Dim key As String = WClient.DownloadString("http://www.vpnvendor.example/desktop/verify.php?k=" & My.Settings.AKey)
+            Dim key As String = WClient.DownloadString(My.Settings.VendorUrl & "/verify.php?k=" & My.Settings.AKey)
             e.Result = (decryptText(key))
 
         Catch ex As Exception
