@@ -25,6 +25,11 @@ Partial Class Form1
         Me.lblHead = New System.Windows.Forms.Label()
         Me.cmbCountry = New System.Windows.Forms.ComboBox()
         Me.lblLeft = New System.Windows.Forms.Label()
+        Me.picFlag = New System.Windows.Forms.PictureBox()
+        Me.lblLatency = New System.Windows.Forms.Label()
+        Me.btnConnect = New System.Windows.Forms.Button()
+        Me.btnUpgrade = New System.Windows.Forms.Button()
+        CType(Me.picFlag, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'lblHead
@@ -57,12 +62,54 @@ Partial Class Form1
         Me.lblLeft.TabIndex = 2
         Me.lblLeft.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
+        'picFlag
+        '
+        Me.picFlag.Location = New System.Drawing.Point(12, 70)
+        Me.picFlag.Name = "picFlag"
+        Me.picFlag.Size = New System.Drawing.Size(40, 26)
+        Me.picFlag.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.picFlag.TabIndex = 3
+        Me.picFlag.TabStop = False
+        '
+        'lblLatency
+        '
+        Me.lblLatency.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLatency.Location = New System.Drawing.Point(60, 105)
+        Me.lblLatency.Name = "lblLatency"
+        Me.lblLatency.Size = New System.Drawing.Size(310, 20)
+        Me.lblLatency.TabIndex = 4
+        '
+        'btnConnect
+        '
+        Me.btnConnect.BackColor = System.Drawing.Color.CornflowerBlue
+        Me.btnConnect.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnConnect.ForeColor = System.Drawing.Color.White
+        Me.btnConnect.Location = New System.Drawing.Point(60, 145)
+        Me.btnConnect.Name = "btnConnect"
+        Me.btnConnect.Size = New System.Drawing.Size(150, 40)
+        Me.btnConnect.TabIndex = 5
+        Me.btnConnect.Text = "Connect"
+        Me.btnConnect.UseVisualStyleBackColor = False
+        '
+        'btnUpgrade
+        '
+        Me.btnUpgrade.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnUpgrade.Location = New System.Drawing.Point(220, 145)
+        Me.btnUpgrade.Name = "btnUpgrade"
+        Me.btnUpgrade.Size = New System.Drawing.Size(150, 40)
+        Me.btnUpgrade.TabIndex = 6
+        Me.btnUpgrade.Text = "Upgrade"
+        '
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(384, 261)
+        Me.Controls.Add(Me.btnUpgrade)
+        Me.Controls.Add(Me.btnConnect)
+        Me.Controls.Add(Me.lblLatency)
+        Me.Controls.Add(Me.picFlag)
         Me.Controls.Add(Me.lblLeft)
         Me.Controls.Add(Me.cmbCountry)
         Me.Controls.Add(Me.lblHead)
@@ -71,10 +118,15 @@ Partial Class Form1
         Me.Name = "Form1"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "GarmeFen Cloud VPN"
+        CType(Me.picFlag, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
     Friend WithEvents lblHead As System.Windows.Forms.Label
     Public WithEvents cmbCountry As System.Windows.Forms.ComboBox
     Public WithEvents lblLeft As System.Windows.Forms.Label
+    Friend WithEvents picFlag As System.Windows.Forms.PictureBox
+    Friend WithEvents lblLatency As System.Windows.Forms.Label
+    Friend WithEvents btnConnect As System.Windows.Forms.Button
+    Friend WithEvents btnUpgrade As System.Windows.Forms.Button
 End Class

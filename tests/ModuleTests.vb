@@ -22,8 +22,13 @@ Public Class ModuleTests
         Assert.Equal(text, DecryptRJ256(key, iv, EncryptRJ256(key, iv, text)).TrimEnd(ChrW(0)))
     End Sub
 
-    Private Function pixel(image As System.Drawing.Image) As Integer
+End Class
+
+Module Pictures
+
+    ' Each placeholder image is of one colour of its own
+    Function pixel(image As System.Drawing.Image) As Integer
         Return CType(image, System.Drawing.Bitmap).GetPixel(0, 0).ToArgb()
     End Function
 
-End Class
+End Module
