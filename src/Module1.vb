@@ -7,12 +7,13 @@ Module Module1
     Public accountType As String
     Public serversInfo As String
 
+    Friend Const m_key As String = "YOUR_32_CHAR_DECRYPTION_KEY_HERE"
+    Friend Const m_iv As String = "YOUR_32_CHAR_INITIAL_VECTOR_HERE"
+
     Function decryptText(ByVal text As String)
 
         On Error Resume Next
 
-        Dim m_key As String = "YOUR_32_CHAR_DECRYPTION_KEY_HERE"
-        Dim m_iv As String = "YOUR_32_CHAR_INITIAL_VECTOR_HERE"
         Return DecryptRJ256(m_key, m_iv, text)
 
     End Function
