@@ -70,7 +70,6 @@ Public Class StandInTests
     Private Function start(ByVal providerUrl As String, ByVal key As String) As Form1
         Settings.Default("ProviderUrl") = providerUrl
         Settings.Default.AKey = key
-        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim timer As Windows.Forms.Timer = dismissMessages()
         Dim splash As Form2 = Program.Forms.Form2
         splash.Show()
@@ -79,8 +78,10 @@ Public Class StandInTests
         Return Program.Forms.Form1
     End Function
 
-    ' Closes each message box as it opens and keeps its text
+    ' Brings the windows' background work back to this thread, as the program's message loop does,
+    ' and closes each message box as it opens, keeping its text
     Private Function dismissMessages() As Windows.Forms.Timer
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim timer As New Windows.Forms.Timer()
         timer.Interval = 50
         AddHandler timer.Tick, Sub()
