@@ -13,9 +13,10 @@ Public Class Form2
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
-            Dim webClient As New System.Net.WebClient
-            Dim result As String = webClient.DownloadString(My.Settings.ProviderUrl)
-            e.Result = decryptText(result)
+            Using webClient As New System.Net.WebClient
+                Dim result As String = webClient.DownloadString(My.Settings.ProviderUrl)
+                e.Result = decryptText(result)
+            End Using
         Catch ex As Exception
             MsgBox("Following error have occurred during collecting server data:" & vbNewLine & "  - " & ex.Message, MsgBoxStyle.Critical, Me.Text)
             Application.Exit()

@@ -12,6 +12,8 @@ Public Class ModuleTests
     <Fact>
     Public Sub GetLatencyPingsTheHost()
         Assert.Matches("^[0-9]+ms$", getLatency("127.0.0.1"))
+        ' No host answers at a documentation address: the failure must not read as a latency
+        Assert.DoesNotMatch("ms$", getLatency("198.51.100.1"))
     End Sub
 
     <Fact>
